@@ -228,7 +228,7 @@ Partial Class FrmMain
         Me.colAssembly.AppearanceHeader.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.colAssembly.AppearanceHeader.Options.UseFont = True
         Me.colAssembly.Caption = "Assembly"
-        Me.colAssembly.FieldName = "Assembly"
+        Me.colAssembly.FieldName = "_Assembly"
         Me.colAssembly.MinWidth = 25
         Me.colAssembly.Name = "colAssembly"
         Me.colAssembly.Visible = True

@@ -1,12 +1,12 @@
 Imports Westwind.Utilities
-Imports RenleTro
-Imports RenleTro.Logger
+Imports NorthernApex
+Imports NorthernApex.Logger
 
-Imports RenleTro.DorreLio.v2.DAL
-Imports RenleTro.DorreLio.Core
+Imports NorthernApex.DorreLio.v2.DAL
+Imports NorthernApex.DorreLio.Core
 
-Imports RenleTro.Windows
-Imports RenleTro.Windows.Forms
+Imports NorthernApex.Windows
+Imports NorthernApex.Windows.Forms
 
 
 Imports DevExpress.XtraEditors

@@ -1,9 +1,9 @@
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Grid
-Imports RenleTro
-Imports RenleTro.Logger
-Imports RenleTro.Threading
-Imports RenleTro.DorreLio.Core
+Imports NorthernApex
+Imports NorthernApex.Logger
+Imports NorthernApex.Threading
+Imports NorthernApex.DorreLio.Core
 
 Public Class FrmReportDetail
 
@@ -16,6 +16,27 @@ Public Class FrmReportDetail
     Private serialNumber As String
     Private modelNumber As String
     Private bInitialized As Boolean
+
+    Public Sub New(coreClient As CoreClientControl, id As String, jobNbr As String, assembly As String, component As String, type As String)
+
+        InitializeComponent()
+
+        controlAppMain = coreClient
+        serialNumber = id
+        modelNumber = type
+
+        lblJobNum.Text = jobNbr
+        lblAssembly.Text = assembly
+        lblComponent.Text = serialNumber
+        lblType.Text = modelNumber
+
+        dsInfo = New dsTagData
+        gcReportDetailList.DataSource = dsInfo
+        gcReportDetailList.DataMember = "TagData"
+
+        HandleGetObsInfo()
+
+    End Sub
 
     Protected Overrides Sub OnLoad(e As EventArgs)
         MyBase.OnLoad(e)
