@@ -296,7 +296,7 @@ Namespace DevExpress.XtraGrid
         Friend ReadOnly Property Manager As CurrencyManager
             Get
                 If mGrid.DataSource Is Nothing OrElse mGrid.BindingContext Is Nothing Then Return Nothing
-                Return TryCast(mGrid.BindingContext(mGrid.DataSource, mGrid.DataMember), CurrencyManager)
+                Return TryCast(mGrid.BindingContext(mGrid.DataSource), CurrencyManager)
             End Get
         End Property
 
@@ -329,9 +329,9 @@ Namespace DevExpress.XtraGrid
                 shown.HeaderCell.Style.Font = column.AppearanceHeader.Font
                 mGrid.Columns.Add(shown)
             Next
-            mGrid.DataMember = mDataMember
+            If mDataSource Is Nothing Then Return
             Try
-                mGrid.DataSource = mDataSource
+                mGrid.DataSource = ListBindingHelper.GetList(mDataSource, mDataMember)
             Catch ex As ArgumentException
                 ' A DataMember that the DataSource does not resolve: nothing is shown until both fit.
                 Unbind()
@@ -339,7 +339,6 @@ Namespace DevExpress.XtraGrid
         End Sub
 
         Private Sub Unbind()
-            mGrid.DataMember = ""
             mGrid.DataSource = Nothing
         End Sub
 
