@@ -25,6 +25,7 @@ Namespace NorthernApex
     End Class
 
     Public Class LLRPControl
+        Inherits LineDevice
 
         Private Const ReaderPort As Integer = 5084
 
@@ -104,13 +105,12 @@ Namespace NorthernApex
 
         End Class
 
-        Private ReadOnly mLink As LineLink
         Private ReadOnly mAntennas As New Hashtable
         Private mConfigLine As String = ""
         Private mConnected As Boolean
 
         Public Sub New(address As String)
-            mLink = New LineLink(address, ReaderPort, AddressOf HandleLine, AddressOf HandleLinkChanged)
+            MyBase.New(address, ReaderPort)
         End Sub
 
         ''' <summary>The key the reader gave in its READER line.</summary>
@@ -122,40 +122,22 @@ Namespace NorthernApex
             End Get
         End Property
 
-        Public ReadOnly Property IsRunning As Boolean
-            Get
-                Return mLink.IsRunning
-            End Get
-        End Property
-
         Public Sub SetRFIDConfig(readerMode As RFIDMode.RFIDModeIdentifier, session As RFIDMode.RFIDSession, searchMode As RFIDMode.RFIDSearchMode)
             mConfigLine = String.Join(" ", "CONFIG", readerMode, session, searchMode)
-        End Sub
-
-        Public Sub Start()
-            mLink.Start()
-        End Sub
-
-        Public Sub Shutdown()
-            mLink.Shutdown(0)
-        End Sub
-
-        Public Sub ShutdownWithWait(waitMs As Integer)
-            mLink.Shutdown(waitMs)
         End Sub
 
         Public Sub ClearAntennaConfiguration()
             SyncLock mAntennas
                 mAntennas.Clear()
             End SyncLock
-            mLink.Send("ANTENNA CLEAR")
+            Send("ANTENNA CLEAR")
         End Sub
 
         Public Sub SetAntennaConfiguration(port As Integer, enabled As Boolean, txPower As Double, rxSensitivity As Integer)
             SyncLock mAntennas
                 If enabled Then mAntennas(port) = port Else mAntennas.Remove(port)
             End SyncLock
-            mLink.Send(String.Format(CultureInfo.InvariantCulture, "ANTENNA {0} {1} {2} {3}", port, If(enabled, 1, 0), txPower, rxSensitivity))
+            Send(String.Format(CultureInfo.InvariantCulture, "ANTENNA {0} {1} {2} {3}", port, If(enabled, 1, 0), txPower, rxSensitivity))
         End Sub
 
         ''' <summary>The enabled antenna ports as configured, each keyed by its port number.</summary>
@@ -166,30 +148,30 @@ Namespace NorthernApex
         End Function
 
         Public Sub EnableRead(eventId As CtrlEventId)
-            mLink.Send("START")
+            Send("START")
             If mConnected Then RaiseEvent StatusChange(Me, CtrlState.Running)
         End Sub
 
         Public Sub DisableRead()
-            mLink.Send("STOP")
+            Send("STOP")
             If mConnected Then RaiseEvent StatusChange(Me, CtrlState.Idle)
         End Sub
 
-        Private Sub HandleLinkChanged(socketConnected As Boolean)
+        Protected Overrides Sub OnLinkChanged(socketConnected As Boolean)
             If Not socketConnected AndAlso mConnected Then
                 mConnected = False
                 RaiseEvent ConnectionStatusChanged(False)
             End If
         End Sub
 
-        Private Sub HandleLine(line As String)
+        Protected Overrides Sub OnLine(line As String)
             Dim fields As String() = line.Trim().Split(" "c)
             Dim antenna As Integer
             Dim rssi As Double
             If Not mConnected AndAlso fields.Length <= 2 AndAlso fields(0) = "READER" Then
                 _ActivationKey = If(fields.Length = 2, fields(1), "")
                 mConnected = True
-                mLink.Send(mConfigLine)
+                Send(mConfigLine)
                 RaiseEvent ConnectionStatusChanged(True)
                 RaiseEvent StatusChange(Me, CtrlState.Idle)
             ElseIf mConnected AndAlso (fields.Length = 4 OrElse fields.Length = 5) AndAlso fields(0) = "TAG" AndAlso

@@ -23,6 +23,7 @@ Namespace NorthernApex.MicroIO
     End Class
 
     Public MustInherit Class IOControl
+        Inherits LineDevice
 
         Public Delegate Sub ConnectionStatusChangedDelegate(sender As Object, isConnected As Boolean)
         Public Delegate Sub InputChangedDelegate(sender As Object, e As InputChange)
@@ -30,7 +31,11 @@ Namespace NorthernApex.MicroIO
         Public Event ConnectionStatusChanged As ConnectionStatusChangedDelegate
         Public Event InputChanged As InputChangedDelegate
 
-        Protected Sub OnConnectionStatusChanged(isConnected As Boolean)
+        Protected Sub New(address As String, port As Integer)
+            MyBase.New(address, port)
+        End Sub
+
+        Protected Overrides Sub OnLinkChanged(isConnected As Boolean)
             RaiseEvent ConnectionStatusChanged(Me, isConnected)
         End Sub
 
@@ -43,56 +48,37 @@ Namespace NorthernApex.MicroIO
     Public Class G120_IO
         Inherits IOControl
 
-        Private ReadOnly mLink As LineLink
         Private mInputs As Integer
 
         Public Sub New(address As String, port As Integer)
-            mLink = New LineLink(address, port, AddressOf HandleLine, AddressOf OnConnectionStatusChanged)
-        End Sub
-
-        Public ReadOnly Property IsRunning As Boolean
-            Get
-                Return mLink.IsRunning
-            End Get
-        End Property
-
-        Public Sub Start()
-            mLink.Start()
-        End Sub
-
-        Public Sub Shutdown()
-            mLink.Shutdown(0)
-        End Sub
-
-        Public Sub ShutdownWithWait(waitMs As Integer)
-            mLink.Shutdown(waitMs)
+            MyBase.New(address, port)
         End Sub
 
         Public Sub SetSLRed(isOn As Boolean)
-            mLink.Send("RED " & If(isOn, 1, 0))
+            Send("RED " & If(isOn, 1, 0))
         End Sub
 
         Public Sub SetSLAmber(isOn As Boolean)
-            mLink.Send("AMBER " & If(isOn, 1, 0))
+            Send("AMBER " & If(isOn, 1, 0))
         End Sub
 
         Public Sub SetSLGreen(isOn As Boolean)
-            mLink.Send("GREEN " & If(isOn, 1, 0))
+            Send("GREEN " & If(isOn, 1, 0))
         End Sub
 
         Public Sub SetSLGreenBlink()
-            mLink.Send("BLINK GREEN")
+            Send("BLINK GREEN")
         End Sub
 
         Public Sub SetSystemReadyState(isReady As Boolean)
-            mLink.Send("READY " & If(isReady, 1, 0))
+            Send("READY " & If(isReady, 1, 0))
         End Sub
 
         Public Sub LED_Off()
-            mLink.Send("LED OFF")
+            Send("LED OFF")
         End Sub
 
-        Private Sub HandleLine(line As String)
+        Protected Overrides Sub OnLine(line As String)
             Dim fields As String() = line.Trim().Split(" "c)
             Dim index, state As Byte
             Dim register As Integer

@@ -90,10 +90,32 @@ Friend Module Bench
         Return station
     End Function
 
-    ''' <summary>Closes the main window and waits until it is gone.</summary>
-    Public Sub CloseStation(station As FrmMain)
-        If Not station.IsDisposed Then station.Close()
-        WaitFor(Function() station.IsDisposed, 15000)
+    ''' <summary>Runs the test on the UI thread with the main window open, and closes the window after it.</summary>
+    Public Sub AtStation(test As Action(Of FrmMain))
+        OnUiThread(
+            Sub()
+                Dim station As FrmMain = OpenStation()
+                Try
+                    test(station)
+                Finally
+                    If Not station.IsDisposed Then station.Close()
+                    WaitFor(Function() station.IsDisposed, 15000)
+                End Try
+            End Sub)
+    End Sub
+
+    ''' <summary>Adds a row to a tag table as FrmMain does for a new tag.</summary>
+    Public Sub AddTag(table As dsTagData.TagDataDataTable, epc As String, job As String)
+        Dim row As dsTagData.TagDataRow = table.NewTagDataRow()
+        row._Id = epc
+        row.JobNbr = job
+        row._Assembly = "E12345"
+        row.Component = "0007"
+        row.Type = "CONS"
+        row.Height = 30.375D
+        row.Width = 15.25D
+        table.AddTagDataRow(row)
+        table.AcceptChanges()
     End Sub
 
     ''' <summary>

@@ -16,55 +16,49 @@ Public Class ConfigTests
                                 End Sub)
     End Function
 
-    Private Shared Function AnswerMessage() As DialogAnswer
+    Private Shared Function AnswerAccessDenied() As DialogAnswer
         Return New DialogAnswer(Function(f) f.Text = "Access Denied", Sub(f) f.Close())
     End Function
 
     <Fact>
     Public Sub AWrongEmptyOrCancelledPasswordOpensNoSettings()
-        OnUiThread(
-            Sub()
-                ' Each refusal makes a new reader control without shutting down the old one: they look
-                ' for a reader on an address where none listens.
-                App.Configuration.Impinj_Reader_Address = "127.0.0.9"
-                Dim station As FrmMain = OpenStation()
-                Try
+        ' Each refusal makes a new reader control without shutting down the old one: they look for a
+        ' reader on an address where none listens.
+        WriteSettings()
+        App.Configuration.Impinj_Reader_Address = "127.0.0.9"
+        Try
+            AtStation(
+                Sub(station)
                     Dim settings As New DialogAnswer(Function(f) TypeOf f Is FrmOptions, Sub(f) f.Close())
                     For Each password As String In {"wrong", ""}
                         AnswerPassword(password)
-                        Dim denied As DialogAnswer = AnswerMessage()
+                        Dim denied As DialogAnswer = AnswerAccessDenied()
                         station.mnuOptions.PerformClick()
                         Assert.Equal({"Access Denied"}, denied.Answered)
                     Next
                     Dim passwordDialog As DialogAnswer = AnswerPassword(Nothing)
-                    Dim cancelled As DialogAnswer = AnswerMessage()
+                    Dim cancelled As DialogAnswer = AnswerAccessDenied()
                     station.mnuOptions.PerformClick()
                     Assert.Single(passwordDialog.Answered)
                     Assert.Empty(cancelled.Answered)
                     Assert.Empty(settings.Answered)
-                Finally
-                    App.Configuration.Impinj_Reader_Address = "127.0.0.1"
-                    CloseStation(station)
-                End Try
-            End Sub)
+                End Sub)
+        Finally
+            App.Configuration.Impinj_Reader_Address = "127.0.0.1"
+        End Try
     End Sub
 
     <Fact>
     Public Sub OkWritesAndAppliesTheChangedSettings()
-        OnUiThread(
-            Sub()
-                Using firstModule As New FakeDevice("127.0.0.1", 14220), movedModule As New FakeDevice("127.0.0.2", 14220)
-                    Dim station As FrmMain = OpenStation()
-                    Try
+        Using firstModule As New FakeDevice("127.0.0.1", 14220), movedModule As New FakeDevice("127.0.0.2", 14220)
+            Try
+                AtStation(
+                    Sub(station)
                         Assert.True(WaitFor(Function() firstModule.Connections = 1))
                         Dim table As dsTagData.TagDataDataTable = CType(station.gcTags.DataSource, dsTagData).TagData
                         For Each epc As String In {"A1", "A2", "A3"}
-                            Dim row As dsTagData.TagDataRow = table.NewTagDataRow()
-                            row._Id = epc
-                            row.JobNbr = epc
-                            table.AddTagDataRow(row)
+                            AddTag(table, epc, epc)
                         Next
-                        table.AcceptChanges()
                         Pump(200)
 
                         AnswerPassword(BenchPassword)
@@ -82,37 +76,31 @@ Public Class ConfigTests
                         Assert.Contains("<add key=""StationName"" value=""Renamed Bench"" />", File.ReadAllText(SettingsFile))
                         Assert.Equal({"A2", "A3"}, Enumerable.Range(0, station.gvTags.RowCount).Select(Function(i) CStr(station.gvTags.GetRowCellValue(i, "JobNbr"))).ToArray())
                         Assert.True(WaitFor(Function() movedModule.Connections = 1 AndAlso station.lblIOStatus.Text = "IO Status : Connected"))
-                    Finally
-                        App.Configuration.StationName = "Test Bench"
-                        App.Configuration.Max_Tags_On_Screen = 50
-                        App.Configuration.G120IPAddress = "127.0.0.1"
-                        App.Configuration.Write()
-                        CloseStation(station)
-                    End Try
-                End Using
-            End Sub)
+                    End Sub)
+            Finally
+                App.Configuration.StationName = "Test Bench"
+                App.Configuration.Max_Tags_On_Screen = 50
+                App.Configuration.G120IPAddress = "127.0.0.1"
+                App.Configuration.Write()
+            End Try
+        End Using
     End Sub
 
     <Fact>
     Public Sub CancelLeavesTheSettingsAsTheyWere()
-        OnUiThread(
-            Sub()
-                Dim station As FrmMain = OpenStation()
-                Try
-                    AnswerPassword(BenchPassword)
-                    Dim settings As New DialogAnswer(Function(f) TypeOf f Is FrmOptions,
-                                                     Sub(f)
-                                                         App.Configuration.StationName = "Not Kept"
-                                                         CType(f, FrmOptions).btnCancel.PerformClick()
-                                                     End Sub)
-                    station.mnuOptions.PerformClick()
+        AtStation(
+            Sub(station)
+                AnswerPassword(BenchPassword)
+                Dim settings As New DialogAnswer(Function(f) TypeOf f Is FrmOptions,
+                                                 Sub(f)
+                                                     App.Configuration.StationName = "Not Kept"
+                                                     CType(f, FrmOptions).btnCancel.PerformClick()
+                                                 End Sub)
+                station.mnuOptions.PerformClick()
 
-                    Assert.Single(settings.Answered)
-                    Assert.Equal("Test Bench", App.Configuration.StationName)
-                    Assert.Equal("Test Bench", station.lblStationName.Text)
-                Finally
-                    CloseStation(station)
-                End Try
+                Assert.Single(settings.Answered)
+                Assert.Equal("Test Bench", App.Configuration.StationName)
+                Assert.Equal("Test Bench", station.lblStationName.Text)
             End Sub)
     End Sub
 

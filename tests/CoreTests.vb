@@ -19,12 +19,16 @@ Public Class CoreTests
         Return response.ObservationList.Count
     End Function
 
-    ''' <summary>Opens the station with a reader and a module, and waits until it can scan.</summary>
-    Private Shared Function OpenScanningStation(reader As FakeDevice) As FrmMain
-        Dim station As FrmMain = OpenStation()
-        Assert.True(WaitFor(Function() station.lblCoreStatus.Text = "Core Status : Connected" AndAlso reader.Received("ANTENNA 1 1 22 -70")))
-        Return station
-    End Function
+    ''' <summary>Runs the test at a station with a reader and a module, once the station can scan.</summary>
+    Private Shared Sub AtScanningStation(test As Action(Of FrmMain, FakeDevice, FakeDevice))
+        Using reader As New FakeDevice("127.0.0.1", 5084, "READER bench-1"), ioModule As New FakeDevice("127.0.0.1", 14220)
+            AtStation(
+                Sub(station)
+                    Assert.True(WaitFor(Function() station.lblCoreStatus.Text = "Core Status : Connected" AndAlso reader.Received("ANTENNA 1 1 22 -70")))
+                    test(station, reader, ioModule)
+                End Sub)
+        End Using
+    End Sub
 
     ''' <summary>Puts a part on sensor 0 and reads the tags, then takes it off and waits for the reader to stop.</summary>
     Private Shared Sub Scan(station As FrmMain, reader As FakeDevice, ioModule As FakeDevice, ParamArray tags() As String)
@@ -41,98 +45,79 @@ Public Class CoreTests
 
     <Fact>
     Public Sub AScanShowsAndPostsEachNewDorreLioTag()
-        OnUiThread(
-            Sub()
-                Using reader As New FakeDevice("127.0.0.1", 5084, "READER bench-1"), ioModule As New FakeDevice("127.0.0.1", 14220)
-                    Dim station As FrmMain = OpenScanningStation(reader)
-                    Try
-                        ioModule.Send("IN 0 1")
-                        Assert.True(WaitFor(Function() reader.Received("START")))
-                        reader.Send("TAG " & ConsoleTag & " 1 -55")
-                        reader.Send("TAG " & StationTag & " 2 -60.5 E2801160")
-                        Assert.True(WaitFor(Function() station.gvTags.RowCount = 2))
-                        Dim table As dsTagData.TagDataDataTable = CType(station.gcTags.DataSource, dsTagData).TagData
-                        Assert.Equal({"1234567", "E12345", "0007", "CONS", "30.375", "15.25"},
-                                     {table(0).JobNbr, table(0)._Assembly, table(0).Component, table(0).Type, CStr(table(0).Height), CStr(table(0).Width)})
-                        Assert.Equal({"1234567", "E12346", "0008", "STAT", "31.5", "10.125"},
-                                     {table(1).JobNbr, table(1)._Assembly, table(1).Component, table(1).Type, CStr(table(1).Height), CStr(table(1).Width)})
-                        Assert.Equal("Tags Read : 2", station.lblTagCount.Text)
+        AtScanningStation(
+            Sub(station, reader, ioModule)
+                ioModule.Send("IN 0 1")
+                Assert.True(WaitFor(Function() reader.Received("START")))
+                reader.Send("TAG " & ConsoleTag & " 1 -55")
+                reader.Send("TAG " & StationTag & " 2 -60.5 E2801160")
+                Assert.True(WaitFor(Function() station.gvTags.RowCount = 2))
+                Dim table As dsTagData.TagDataDataTable = CType(station.gcTags.DataSource, dsTagData).TagData
+                Assert.Equal({"1234567", "E12345", "0007", "CONS", "30.375", "15.25"},
+                             {table(0).JobNbr, table(0)._Assembly, table(0).Component, table(0).Type, CStr(table(0).Height), CStr(table(0).Width)})
+                Assert.Equal({"1234567", "E12346", "0008", "STAT", "31.5", "10.125"},
+                             {table(1).JobNbr, table(1)._Assembly, table(1).Component, table(1).Type, CStr(table(1).Height), CStr(table(1).Width)})
+                Assert.Equal("Tags Read : 2", station.lblTagCount.Text)
 
-                        ' A tag read again, and a tag of another layout, add no row.
-                        reader.Send("TAG " & ConsoleTag & " 3 -50")
-                        reader.Send("TAG E28011606000020000000000 1 -50")
-                        Pump(500)
-                        Assert.Equal(2, station.gvTags.RowCount)
-                        Assert.Equal(1, StoredObservations(ConsoleTag))
-                        Assert.Equal(1, StoredObservations(StationTag))
+                ' A tag read again, and a tag of another layout, add no row.
+                reader.Send("TAG " & ConsoleTag & " 3 -50")
+                reader.Send("TAG E28011606000020000000000 1 -50")
+                Pump(500)
+                Assert.Equal(2, station.gvTags.RowCount)
+                Assert.Equal(1, StoredObservations(ConsoleTag))
+                Assert.Equal(1, StoredObservations(StationTag))
 
-                        ' Reading stops RFID_DisableReadDelay (1.5 s) after the part leaves the sensor.
-                        ioModule.Send("IN 0 0")
-                        Pump(1000)
-                        Assert.False(reader.Received("STOP"))
-                        Assert.True(WaitFor(Function() reader.Received("STOP"), 3000))
-                    Finally
-                        CloseStation(station)
-                    End Try
-                End Using
+                ' Reading stops RFID_DisableReadDelay (1.5 s) after the part leaves the sensor.
+                ioModule.Send("IN 0 0")
+                Pump(1000)
+                Assert.False(reader.Received("STOP"))
+                Assert.True(WaitFor(Function() reader.Received("STOP"), 3000))
             End Sub)
     End Sub
 
     <Fact>
     Public Sub AnEmptyReaderKeyIsRefusedAndItsTagsDropped()
-        OnUiThread(
-            Sub()
-                Using reader As New FakeDevice("127.0.0.1", 5084, "READER"), ioModule As New FakeDevice("127.0.0.1", 14220)
-                    Dim station As FrmMain = OpenStation()
-                    Try
-                        Assert.True(WaitFor(Function() station.lblReaderStatus.Text = "Reader Status : Connected" AndAlso
-                                                       station.lblCoreStatus.Text = "Core Status : Not Connected"))
-                        ioModule.Send("IN 0 1")
-                        reader.Send("TAG D1011234567451234500091E0C0F0800 1 -55")
-                        Pump(1000)
-                        Assert.False(reader.Received("START"))
-                        Assert.Equal(0, station.gvTags.RowCount)
-                        Assert.Equal(0, StoredObservations("D1011234567451234500091E0C0F0800"))
-                    Finally
-                        CloseStation(station)
-                    End Try
-                End Using
-            End Sub)
+        Using reader As New FakeDevice("127.0.0.1", 5084, "READER"), ioModule As New FakeDevice("127.0.0.1", 14220)
+            AtStation(
+                Sub(station)
+                    Assert.True(WaitFor(Function() station.lblReaderStatus.Text = "Reader Status : Connected" AndAlso
+                                                   station.lblCoreStatus.Text = "Core Status : Not Connected"))
+                    ioModule.Send("IN 0 1")
+                    reader.Send("TAG D1011234567451234500091E0C0F0800 1 -55")
+                    Pump(1000)
+                    Assert.False(reader.Received("START"))
+                    Assert.Equal(0, station.gvTags.RowCount)
+                    Assert.Equal(0, StoredObservations("D1011234567451234500091E0C0F0800"))
+                End Sub)
+        End Using
     End Sub
 
     <Fact>
     Public Sub TheTagResolverFindsTheAssetsOfAScannedJob()
-        OnUiThread(
-            Sub()
-                Using reader As New FakeDevice("127.0.0.1", 5084, "READER bench-1"), ioModule As New FakeDevice("127.0.0.1", 14220)
-                    Dim station As FrmMain = OpenScanningStation(reader)
-                    Try
-                        Scan(station, reader, ioModule, "TAG D1017654321421234500121E0C0F0800 1 -55")
+        AtScanningStation(
+            Sub(station, reader, ioModule)
+                Scan(station, reader, ioModule, "TAG D1017654321421234500121E0C0F0800 1 -55")
 
-                        Dim found As New List(Of String())
-                        Dim unknown As Integer = -1
-                        Dim resolver As New DialogAnswer(
-                            Function(f) TypeOf f Is FrmReport,
-                            Sub(f)
-                                Dim report As FrmReport = CType(f, FrmReport)
-                                Dim table As dsTagData.TagDataDataTable = CType(report.gcReportList.DataSource, dsTagData).TagData
-                                report.txtJobNum.Text = "7654321"
-                                report.btnSearch.PerformClick()
-                                found.AddRange(table.Select(Function(r) New String() {r._Id, r.JobNbr, r._Assembly, r.Component, CStr(r.Height), CStr(r.Width), r.LastSeen}))
-                                report.txtJobNum.Text = "7000000"
-                                report.btnSearch.PerformClick()
-                                unknown = table.Count
-                                report.btnClose.PerformClick()
-                            End Sub)
-                        station.mnuTags.PerformClick()
+                Dim found As New List(Of String())
+                Dim unknown As Integer = -1
+                Dim resolver As New DialogAnswer(
+                    Function(f) TypeOf f Is FrmReport,
+                    Sub(f)
+                        Dim report As FrmReport = CType(f, FrmReport)
+                        Dim table As dsTagData.TagDataDataTable = CType(report.gcReportList.DataSource, dsTagData).TagData
+                        report.txtJobNum.Text = "7654321"
+                        report.btnSearch.PerformClick()
+                        found.AddRange(table.Select(Function(r) New String() {r._Id, r.JobNbr, r._Assembly, r.Component, CStr(r.Height), CStr(r.Width), r.LastSeen}))
+                        report.txtJobNum.Text = "7000000"
+                        report.btnSearch.PerformClick()
+                        unknown = table.Count
+                        report.btnClose.PerformClick()
+                    End Sub)
+                station.mnuTags.PerformClick()
 
-                        Assert.Single(found)
-                        Assert.Equal({"D1017654321421234500121E0C0F0800", "7654321", "B12345", "0012", "30.375", "15.25", "Test Bench"}, found(0))
-                        Assert.Equal(0, unknown)
-                    Finally
-                        CloseStation(station)
-                    End Try
-                End Using
+                Assert.Single(found)
+                Assert.Equal({"D1017654321421234500121E0C0F0800", "7654321", "B12345", "0012", "30.375", "15.25", "Test Bench"}, found(0))
+                Assert.Equal(0, unknown)
             End Sub)
     End Sub
 
@@ -154,22 +139,21 @@ Public Class CoreTests
 
     <Fact>
     Public Sub TheTagDetailListsTheObservationsNewestFirst()
+        Const Tag As String = "D1015550001451234500131E0C0F0800"
+        Try
+            AtScanningStation(
+                Sub(station, reader, ioModule)
+                    Scan(station, reader, ioModule, "TAG " & Tag & " 1 -55")
+                    station.btnClear.PerformClick()
+                    App.Configuration.StationName = "Second Bench"
+                    Scan(station, reader, ioModule, "TAG " & Tag & " 2 -61")
+                End Sub)
+        Finally
+            App.Configuration.StationName = "Test Bench"
+        End Try
+
         OnUiThread(
             Sub()
-                Const Tag As String = "D1015550001451234500131E0C0F0800"
-                Using reader As New FakeDevice("127.0.0.1", 5084, "READER bench-1"), ioModule As New FakeDevice("127.0.0.1", 14220)
-                    Dim station As FrmMain = OpenScanningStation(reader)
-                    Try
-                        Scan(station, reader, ioModule, "TAG " & Tag & " 1 -55")
-                        station.btnClear.PerformClick()
-                        App.Configuration.StationName = "Second Bench"
-                        Scan(station, reader, ioModule, "TAG " & Tag & " 2 -61")
-                    Finally
-                        App.Configuration.StationName = "Test Bench"
-                        CloseStation(station)
-                    End Try
-                End Using
-
                 Using detail As New FrmReportDetail(CoreClient(), Tag, "5550001", "E12345", "0013", "CONS")
                     detail.Show()
                     Pump(200)
