@@ -312,18 +312,19 @@ Namespace DevExpress.XtraGrid
         ''' <summary>Binds the rows of DataSource and DataMember to the visible columns of the main view.</summary>
         Friend Sub LoadGrid()
             If mInitializing Then Return
-            Unbind()
+            mGrid.DataSource = Nothing
             mGrid.Columns.Clear()
             Dim view As GridView = TryCast(mMainView, GridView)
             If view Is Nothing Then Return
             mGrid.ReadOnly = Not view.OptionsBehavior.Editable
             For Each column As GridColumn In view.Columns.Where(Function(c) c.Visible).OrderBy(Function(c) c.VisibleIndex)
+                Dim minWidth As Integer = Math.Max(2, column.MinWidth)
                 Dim shown As New DataGridViewTextBoxColumn With {
                     .Name = column.Name,
                     .DataPropertyName = column.FieldName,
                     .HeaderText = column.Caption,
-                    .MinimumWidth = Math.Max(2, column.MinWidth),
-                    .Width = Math.Max(Math.Max(2, column.MinWidth), column.Width)}
+                    .MinimumWidth = minWidth,
+                    .Width = Math.Max(minWidth, column.Width)}
                 shown.DefaultCellStyle.Font = column.AppearanceCell.Font
                 shown.DefaultCellStyle.Format = column.DisplayFormat.FormatString
                 shown.HeaderCell.Style.Font = column.AppearanceHeader.Font
@@ -334,12 +335,7 @@ Namespace DevExpress.XtraGrid
                 mGrid.DataSource = ListBindingHelper.GetList(mDataSource, mDataMember)
             Catch ex As ArgumentException
                 ' A DataMember that the DataSource does not resolve: nothing is shown until both fit.
-                Unbind()
             End Try
-        End Sub
-
-        Private Sub Unbind()
-            mGrid.DataSource = Nothing
         End Sub
 
         Private Sub GridCellClick(sender As Object, e As DataGridViewCellEventArgs)
