@@ -791,12 +791,14 @@ Public Class FrmMain
                         CheckPasswordEntry = True
                     Else
                         MessageBox.Show(Text:="Password is incorrect", caption:="Access Denied", buttons:=MessageBoxButtons.OK, icon:=MessageBoxIcon.Exclamation)
-                        ' Both failure paths recreate the reader control, and mnuOptions_Click
-                        ' returns without doing so itself.
+                        ' Both failure paths shut down and recreate the reader control, and
+                        ' mnuOptions_Click returns without doing so itself.
+                        Call ShutDownLLRPControl()
                         Call CreateRfidControl()
                     End If
                 Else
                     Cancelled = True
+                    Call ShutDownLLRPControl()
                     Call CreateRfidControl()
                 End If
             End Using
@@ -1588,7 +1590,7 @@ Public Class FrmMain
                 ConnectCore(mRFIDCtrl.ActivationKey)
             End If
 
-            mRFIDCtrl_isConnected = True
+            mRFIDCtrl_isConnected = isConnected
 
 
         Catch ex As Exception

@@ -119,12 +119,11 @@ Public Class FrmReport
                         Dim assmslst As List(Of AssetMaster) = assmsgres.AssetList
                         For Each assElem As AssetMaster In assmslst
 
-                            ' An empty Assembly makes Substring throw, which ends the loop in the
-                            ' Catch below with only the earlier rows added.
-                            Dim lastDigit As String = assElem.Assembly.Substring(assElem.Assembly.Length - 1)
+                            ' An empty Assembly gives an empty last character.
+                            Dim lastDigit As String = Strings.Right(assElem.Assembly, 1)
 
                             ' Team says there's some missing types from MES
-                            If (assElem.Type = "" = True) Or (assElem.Type.Length <= 2 = True) Then
+                            If (assElem.Type = "" = True) OrElse (assElem.Type.Length <= 2 = True) Then
                                 If lastDigit = CRI_String(17234) = True Then
                                     ' The integer is converted to the string "1", which is the
                                     ' form CnvType matches.
@@ -157,9 +156,8 @@ Public Class FrmReport
                             Else
 
                                 ' Component is built from the digits of Assembly in order, so
-                                ' "A12B3" gives 123 and "A007" gives 7. With no digits,
-                                ' Integer.Parse throws FormatException. More than Integer.MaxValue
-                                ' throws OverflowException. Either one ends the loop in the Catch.
+                                ' "A12B3" gives 123 and "A007" gives 7. With no digits, or more than
+                                ' Integer.MaxValue, Component is left blank.
                                 Dim numericPart As String = ""
                                 Dim textPart As String = ""
 
@@ -176,9 +174,9 @@ Public Class FrmReport
                                 Next
 
                                 ' Convert the numeric part into an integer
-                                Dim intValue As Integer = Integer.Parse(numericPart)
+                                Dim intValue As Integer
 
-                                newRow.Component = intValue
+                                If Integer.TryParse(numericPart, intValue) Then newRow.Component = intValue
                             End If
                             newRow.Type = convType
 
@@ -300,8 +298,7 @@ Public Class FrmReport
         Try
             If gvReportList.RowCount > 0 Then
 
-                ' With nothing selected, rowSelected(0) throws and the empty Catch ends the click
-                ' without a message.
+                ' With nothing selected, rowSelected(0) throws and the Catch logs it.
                 Dim rowSelected As Integer() = gvReportList.GetSelectedRows()
                 Dim drSelected As dsTagData.TagDataRow = CType(CType(gvReportList.GetRow(rowSelected(0)), DataRowView).Row,
                                                            dsTagData.TagDataRow)
@@ -320,6 +317,7 @@ Public Class FrmReport
             End If
 
         Catch ex As Exception
+            AppLogger.LogMsg(LogLevel.Warning, "FrmReport.btnTagDetail_Click:", ex)
         End Try
 
     End Sub

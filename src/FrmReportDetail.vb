@@ -98,7 +98,7 @@ Public Class FrmReportDetail
                         newRow.RSSI = observation.RSSI
                     End If
                     ' Formatting and parsing back drops fractions of a second.
-                    newRow.Timestamp = CDate(observation.ObservationTime.ToString("MM/dd/yyyy HH:mm:ss"))
+                    newRow.Timestamp = CDate(observation.ObservationTime.ToString("s"))
 
                     newRow.EndEdit()
                     dsInfo.TagData.AddTagDataRow(newRow)
@@ -106,14 +106,15 @@ Public Class FrmReportDetail
                 Next
 
                 dsInfo.TagData.AcceptChanges()
+                bRunPending = False
 
             End If
 
         Catch ex As Exception
             AppLogger.LogMsg(LogLevel.Warning, "NA-WDC_FrmReportDetail.InitList:", ex)
+            ' A failed fetch clears the flag as well, so it does not block later refreshes.
+            bRunPending = False
         End Try
-        ' Runs after the catch as well, so a failed fetch does not block later refreshes.
-        bRunPending = False
 
     End Sub
 

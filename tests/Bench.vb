@@ -161,6 +161,7 @@ Friend Class FakeDevice
     Private ReadOnly mLines As New List(Of String)
     Private mClient As TcpClient
     Private mConnections As Integer
+    Private mOpenConnections As Integer
 
     Public Sub New(address As String, port As Integer, Optional greeting As String = Nothing)
         mGreeting = greeting
@@ -174,6 +175,13 @@ Friend Class FakeDevice
     Public ReadOnly Property Connections As Integer
         Get
             Return mConnections
+        End Get
+    End Property
+
+    ''' <summary>The connections that the driver has not closed.</summary>
+    Public ReadOnly Property OpenConnections As Integer
+        Get
+            Return mOpenConnections
         End Get
     End Property
 
@@ -206,6 +214,7 @@ Friend Class FakeDevice
                 mClient = client
                 If mGreeting IsNot Nothing Then Send(mGreeting)
                 Interlocked.Increment(mConnections)
+                Interlocked.Increment(mOpenConnections)
                 Dim reader As New Thread(Sub() ReadLoop(client)) With {.IsBackground = True}
                 reader.Start()
             Loop
@@ -225,6 +234,7 @@ Friend Class FakeDevice
             End While
         Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is ObjectDisposedException
         End Try
+        Interlocked.Decrement(mOpenConnections)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -22,13 +22,11 @@ Public Class ConfigTests
 
     <Fact>
     Public Sub AWrongEmptyOrCancelledPasswordOpensNoSettings()
-        ' Each refusal makes a new reader control without shutting down the old one: they look for a
-        ' reader on an address where none listens.
-        WriteSettings()
-        App.Configuration.Impinj_Reader_Address = "127.0.0.9"
-        Try
+        ' Each refusal replaces the reader control; the one it replaces lets go of the reader.
+        Using reader As New FakeDevice("127.0.0.1", 5084, "READER bench-1")
             AtStation(
                 Sub(station)
+                    Assert.True(WaitFor(Function() station.lblReaderStatus.Text = "Reader Status : Connected"))
                     Dim settings As New DialogAnswer(Function(f) TypeOf f Is FrmOptions, Sub(f) f.Close())
                     For Each password As String In {"wrong", ""}
                         AnswerPassword(password)
@@ -42,10 +40,9 @@ Public Class ConfigTests
                     Assert.Single(passwordDialog.Answered)
                     Assert.Empty(cancelled.Answered)
                     Assert.Empty(settings.Answered)
+                    Assert.True(WaitFor(Function() reader.OpenConnections = 1 AndAlso station.lblReaderStatus.Text = "Reader Status : Connected"))
                 End Sub)
-        Finally
-            App.Configuration.Impinj_Reader_Address = "127.0.0.1"
-        End Try
+        End Using
     End Sub
 
     <Fact>

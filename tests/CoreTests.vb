@@ -140,6 +140,7 @@ Public Class CoreTests
     <Fact>
     Public Sub TheTagDetailListsTheObservationsNewestFirst()
         Const Tag As String = "D1015550001451234500131E0C0F0800"
+        Dim scanned As Date = Now.AddSeconds(-1)
         Try
             AtScanningStation(
                 Sub(station, reader, ioModule)
@@ -154,6 +155,8 @@ Public Class CoreTests
 
         OnUiThread(
             Sub()
+                ' A culture that writes the day first and splits the date with dots.
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
                 Using detail As New FrmReportDetail(CoreClient(), Tag, "5550001", "E12345", "0013", "CONS")
                     detail.Show()
                     Pump(200)
@@ -166,6 +169,7 @@ Public Class CoreTests
                     Dim table As dsTagData.TagDataDataTable = CType(detail.gcReportDetailList.DataSource, dsTagData).TagData
                     Assert.Equal({"1", "2"}, table.Select(Function(r) r._Id).ToArray())
                     Assert.Equal("5550001", table(0).JobNbr)
+                    Assert.All(table, Sub(r) Assert.InRange(r.Timestamp, scanned, Now))
                 End Using
             End Sub)
     End Sub
