@@ -18,7 +18,7 @@ Public Class FrmMain
 #Region " Constants "
 
     ''' <summary>
-    ''' These values are repeated as literals in the WindowsEventLogLogger call in OnLoad.
+    ''' The source and log name of the WindowsEventLogLogger added in OnLoad.
     ''' </summary>
     Public Const EVENTLOGGER_SOURCE As String = "DorreLio.Visibility"
     Public Const EVENTLOGGER_LOGNAME As String = "DorreLio"
@@ -115,7 +115,7 @@ Public Class FrmMain
 
         Me.RestoreWindowState()
 
-        AppLogger.Add(New WindowsEventLogLogger(LogLevel.Info, "DorreLio.Visibility", "DorreLio"))
+        AppLogger.Add(New WindowsEventLogLogger(LogLevel.Info, EVENTLOGGER_SOURCE, EVENTLOGGER_LOGNAME))
 
         Try
             If App.Configuration.VerboseLoggingEnabled Then
