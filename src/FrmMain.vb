@@ -403,10 +403,9 @@ Public Class FrmMain
                     'Turn off scanning from last iteration
                     tmrDisableReadDelay.Enabled = False
                     tmrStatusFlasher.Enabled = False
-                    Dim m_control As LLRPControl = mRFIDCtrl
 
                     ' mScanning is cleared here only when the new control already reports running.
-                    If m_control IsNot Nothing AndAlso m_control.IsRunning Then
+                    If mRFIDCtrl IsNot Nothing AndAlso mRFIDCtrl.IsRunning Then
                         If mScanning = True Then
                             mScanning = False
                             lblRFIDState.BackColor = Color.LimeGreen
@@ -911,8 +910,7 @@ Public Class FrmMain
             Exit Sub
         End If
 
-        Dim Ichg As InputChange = e
-        IO_Status_Update(Ichg)
+        IO_Status_Update(e)
 
     End Sub
 
@@ -1178,7 +1176,7 @@ Public Class FrmMain
             ' 0.
             For i = 0 To 9
                 'Get Bit State
-                IN_Bit = (ct.InputRegister >> (i And 15)) And &H1
+                IN_Bit = (ct.InputRegister >> i) And &H1
                 'Handle current bit state
                 DigitalInput(i, IN_Bit)
 
