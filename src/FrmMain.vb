@@ -229,10 +229,10 @@ Public Class FrmMain
     ''' <summary>
     ''' Manually clear all Tag Readings
     ''' </summary>
-    ''' <param name="c"></param>
+    ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub btnClear_Click(ByVal c As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
+    Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
 
         ' lblTagCount.Tag holds the format "Tags Read : {0}", so this shows "Tags Read : 0".
         lblTagCount.Text = String.Format(lblTagCount.Tag.ToString(), 0)
@@ -250,10 +250,10 @@ Public Class FrmMain
     ''' <summary>
     ''' Check LLRP Connectivity before opening menu
     ''' </summary>
-    ''' <param name="c"></param>
+    ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub btnMenu_Click(ByVal c As Object, ByVal e As System.EventArgs) Handles btnMenu.Click
+    Private Sub btnMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMenu.Click
 
         ' A control that is not connected or not running is dropped here and recreated when the
         ' menu closes, giving the reader a fresh connection attempt each time the menu opens.
@@ -271,10 +271,10 @@ Public Class FrmMain
     ''' <summary>
     ''' Check LLRP connected
     ''' </summary>
-    ''' <param name="c"></param>
+    ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub cmsMenu_Closed(ByVal c As Object, ByVal e As System.Windows.Forms.ToolStripDropDownClosedEventArgs) Handles cmsMenu.Closed
+    Private Sub cmsMenu_Closed(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripDropDownClosedEventArgs) Handles cmsMenu.Closed
 
         ' A control is created only when btnMenu_Click left none.
         If mRFIDCtrl Is Nothing Then
@@ -286,10 +286,10 @@ Public Class FrmMain
     ''' <summary>
     ''' Open Service Button
     ''' </summary>
-    ''' <param name="c"></param>
+    ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub mnuOptions_Click(ByVal c As Object, ByVal e As EventArgs) Handles mnuOptions.Click
+    Private Sub mnuOptions_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuOptions.Click
 
         Try
             ' Configuration is refused during a scan because the reader control is shut down and
@@ -487,10 +487,10 @@ Public Class FrmMain
     ''' <summary>
     ''' Opens the Tag Resolver report
     ''' </summary>
-    ''' <param name="c"></param>
+    ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub mnuTags_Click(ByVal c As Object, ByVal e As EventArgs) Handles mnuTags.Click
+    Private Sub mnuTags_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuTags.Click
 
         Using frmTags As New FrmReport(mCoreClient)
             frmTags.ShowDialog()
@@ -501,10 +501,10 @@ Public Class FrmMain
     ''' <summary>
     ''' Closes the application
     ''' </summary>
-    ''' <param name="c"></param>
+    ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub mnuExit_Click(ByVal c As Object, ByVal e As EventArgs) Handles mnuExit.Click
+    Private Sub mnuExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuExit.Click
 
         Close()
 
@@ -513,10 +513,10 @@ Public Class FrmMain
     ''' <summary>
     ''' Reports the reader as not connected when the startup period expires
     ''' </summary>
-    ''' <param name="c"></param>
+    ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub tmrReaderStartupExpire_Tick(ByVal c As Object, ByVal e As EventArgs) Handles tmrReaderStartupExpire.Tick
+    Private Sub tmrReaderStartupExpire_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrReaderStartupExpire.Tick
 
         Try
             ' The handler acts only while mReaderCanError is True. The designer interval gives the
@@ -565,10 +565,10 @@ Public Class FrmMain
     ''' <summary>
     ''' Clears the tag count after a period without tag reads
     ''' </summary>
-    ''' <param name="c"></param>
+    ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub tmrCountResetCheck_Tick(ByVal c As Object, ByVal e As EventArgs) Handles tmrCountResetCheck.Tick
+    Private Sub tmrCountResetCheck_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrCountResetCheck.Tick
 
         ' The timer disables itself after one tick. OnLoad first arms it with the designer
         ' interval of 60000 ms, before any Time_Reset_Count value has been applied.
@@ -591,10 +591,10 @@ Public Class FrmMain
     ''' <summary>
     ''' Stops reading once the read delay has passed
     ''' </summary>
-    ''' <param name="c"></param>
+    ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub tmrDisableReadDelay_Tick(ByVal c As Object, ByVal e As EventArgs) Handles tmrDisableReadDelay.Tick
+    Private Sub tmrDisableReadDelay_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrDisableReadDelay.Tick
 
         ' Both the delay and the flasher stop here, whichever branch follows.
         tmrDisableReadDelay.Enabled = False
@@ -629,10 +629,10 @@ Public Class FrmMain
     ''' <summary>
     ''' Flashes the RFID state and the stack light while scanning
     ''' </summary>
-    ''' <param name="c"></param>
+    ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub tmrStatusFlasher_Tick(ByVal c As Object, ByVal e As EventArgs) Handles tmrStatusFlasher.Tick
+    Private Sub tmrStatusFlasher_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrStatusFlasher.Tick
 
         Try
             Call FlashRFIDState()
@@ -687,10 +687,10 @@ Public Class FrmMain
     ''' <summary>
     ''' Resets the stack light after a blink
     ''' </summary>
-    ''' <param name="c"></param>
+    ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub tmrStackLightReset_Tick(ByVal c As Object, ByVal e As EventArgs) Handles tmrStackLightReset.Tick
+    Private Sub tmrStackLightReset_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrStackLightReset.Tick
 
         tmrStackLightReset.Enabled = False
 
