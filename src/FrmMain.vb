@@ -29,7 +29,7 @@ Public Class FrmMain
 
     Public elog As EventLog
 
-    Private G120RFIDReader As G120_IO
+    Private G120IOModule As G120_IO
 
     Private DevPad_Connected As Boolean
     Private Sensor1_Active As Boolean
@@ -336,7 +336,7 @@ Public Class FrmMain
                 Call ShutDownLLRPControl()
 
                 'Show Config Form
-                Using f2nd As New FrmOptions(Not ReturnPasswordAuth, mRFIDCtrl)
+                Using frmConfig As New FrmOptions(Not ReturnPasswordAuth, mRFIDCtrl)
 
                     'Check Service Key and station name prior to routine entry
                     Dim CoreEndPoint_serviceKey As String = App.Configuration.CoreEndPointName
@@ -351,7 +351,7 @@ Public Class FrmMain
                     Dim G120IPAddress As String = App.Configuration.G120IPAddress
 
                     'Opens Config form
-                    f2nd.ShowDialog()
+                    frmConfig.ShowDialog()
 
                     'Profile Changes
                     'Check Max Tags displayed. Current to Previous iteration
@@ -377,9 +377,9 @@ Public Class FrmMain
 
                     End If
 
-                    ' ShutdownIO leaves G120RFIDReader as Nothing, and that is what lets this
+                    ' ShutdownIO leaves G120IOModule as Nothing, and that is what lets this
                     ' start a fresh module connection.
-                    If App.Configuration.UserG120 = True AndAlso G120RFIDReader Is Nothing Then
+                    If App.Configuration.UserG120 = True AndAlso G120IOModule Is Nothing Then
 
                         Call InitiateDevPad()
 
@@ -537,11 +537,11 @@ Public Class FrmMain
                     ' The stack light changes only when the I/O module is running and enabled in
                     ' configuration. The same guard precedes every stack-light change in this
                     ' form.
-                    If G120RFIDReader IsNot Nothing AndAlso G120RFIDReader.IsRunning AndAlso App.Configuration.UserG120 Then
+                    If G120IOModule IsNot Nothing AndAlso G120IOModule.IsRunning AndAlso App.Configuration.UserG120 Then
 
-                        G120RFIDReader.SetSLRed(True)
-                        G120RFIDReader.SetSLAmber(False)
-                        G120RFIDReader.SetSLGreen(False)
+                        G120IOModule.SetSLRed(True)
+                        G120IOModule.SetSLAmber(False)
+                        G120IOModule.SetSLGreen(False)
 
                     End If
 
@@ -639,12 +639,12 @@ Public Class FrmMain
 
             ' The blink is sent once per stack-light reset period, not on every 500 ms tick,
             ' because a running tmrStackLightReset blocks it until its 1500 ms have passed.
-            If G120RFIDReader IsNot Nothing AndAlso _
-                G120RFIDReader.IsRunning AndAlso _
+            If G120IOModule IsNot Nothing AndAlso _
+                G120IOModule.IsRunning AndAlso _
                     App.Configuration.UserG120 AndAlso _
                         Not tmrStackLightReset.Enabled Then
 
-                G120RFIDReader.SetSLGreenBlink()
+                G120IOModule.SetSLGreenBlink()
                 tmrStackLightReset.Enabled = True
 
             End If
@@ -694,21 +694,21 @@ Public Class FrmMain
 
         tmrStackLightReset.Enabled = False
 
-        If G120RFIDReader IsNot Nothing AndAlso G120RFIDReader.IsRunning AndAlso App.Configuration.UserG120 Then
+        If G120IOModule IsNot Nothing AndAlso G120IOModule.IsRunning AndAlso App.Configuration.UserG120 Then
 
             ' This ends the green blink: steady green if the core client is running, red
             ' otherwise.
             If mCoreClient IsNot Nothing AndAlso mCoreClient.IsRunning Then
 
-                G120RFIDReader.SetSLRed(False)
-                G120RFIDReader.SetSLAmber(False)
-                G120RFIDReader.SetSLGreen(True)
+                G120IOModule.SetSLRed(False)
+                G120IOModule.SetSLAmber(False)
+                G120IOModule.SetSLGreen(True)
 
             Else
 
-                G120RFIDReader.SetSLRed(True)
-                G120RFIDReader.SetSLAmber(False)
-                G120RFIDReader.SetSLGreen(False)
+                G120IOModule.SetSLRed(True)
+                G120IOModule.SetSLAmber(False)
+                G120IOModule.SetSLGreen(False)
 
             End If
 
@@ -818,13 +818,13 @@ Public Class FrmMain
 
         ' Port 14220 is fixed, and only the address comes from configuration. The handlers are
         ' attached before Start.
-        G120RFIDReader = New G120_IO(App.Configuration.G120IPAddress, 14220)
+        G120IOModule = New G120_IO(App.Configuration.G120IPAddress, 14220)
 
-        If G120RFIDReader IsNot Nothing Then
+        If G120IOModule IsNot Nothing Then
 
-            AddHandler G120RFIDReader.ConnectionStatusChanged, AddressOf DevPadConnectionStatusChanged
-            AddHandler G120RFIDReader.InputChanged, AddressOf IOInputChanged
-            G120RFIDReader.Start()
+            AddHandler G120IOModule.ConnectionStatusChanged, AddressOf DevPadConnectionStatusChanged
+            AddHandler G120IOModule.InputChanged, AddressOf IOInputChanged
+            G120IOModule.Start()
 
         End If
 
@@ -834,23 +834,23 @@ Public Class FrmMain
     ' Purpose:  Shuts down IO Control
     Protected Sub ShutdownIO()
 
-        If G120RFIDReader IsNot Nothing Then
+        If G120IOModule IsNot Nothing Then
 
             ' The outputs are turned off before the handlers are removed and the connection
             ' closed, while the module can still receive them.
-            G120RFIDReader.LED_Off()
-            G120RFIDReader.SetSystemReadyState(False)
+            G120IOModule.LED_Off()
+            G120IOModule.SetSystemReadyState(False)
 
-            RemoveHandler G120RFIDReader.ConnectionStatusChanged, AddressOf DevPadConnectionStatusChanged
-            RemoveHandler G120RFIDReader.InputChanged, AddressOf IOInputChanged
-            G120RFIDReader.ShutdownWithWait(500)
-            G120RFIDReader.Shutdown()
+            RemoveHandler G120IOModule.ConnectionStatusChanged, AddressOf DevPadConnectionStatusChanged
+            RemoveHandler G120IOModule.InputChanged, AddressOf IOInputChanged
+            G120IOModule.ShutdownWithWait(500)
+            G120IOModule.Shutdown()
 
         End If
 
         ' The field is cleared in every case. mnuOptions_Click checks for Nothing before calling
         ' InitiateDevPad.
-        G120RFIDReader = Nothing
+        G120IOModule = Nothing
 
     End Sub
 
@@ -1416,7 +1416,7 @@ Public Class FrmMain
 
                 End If
 
-                If G120RFIDReader IsNot Nothing AndAlso G120RFIDReader.IsRunning AndAlso App.Configuration.UserG120 Then
+                If G120IOModule IsNot Nothing AndAlso G120IOModule.IsRunning AndAlso App.Configuration.UserG120 Then
 
                     ' Stack light: green when both the reader and the core client are up, amber
                     ' when the reader is connected but the core client is not running, red when
@@ -1424,15 +1424,15 @@ Public Class FrmMain
                     If mCoreClient IsNot Nothing AndAlso _
                         mCoreClient.IsRunning Then
 
-                        G120RFIDReader.SetSLAmber(False)
-                        G120RFIDReader.SetSLRed(False)
-                        G120RFIDReader.SetSLGreen(True)
+                        G120IOModule.SetSLAmber(False)
+                        G120IOModule.SetSLRed(False)
+                        G120IOModule.SetSLGreen(True)
 
 
                     Else
-                        G120RFIDReader.SetSLAmber(True)
-                        G120RFIDReader.SetSLRed(False)
-                        G120RFIDReader.SetSLGreen(False)
+                        G120IOModule.SetSLAmber(True)
+                        G120IOModule.SetSLRed(False)
+                        G120IOModule.SetSLGreen(False)
 
                     End If
 
@@ -1467,11 +1467,11 @@ Public Class FrmMain
 
                 mReaderWasDisconnected = True
 
-                If G120RFIDReader IsNot Nothing AndAlso G120RFIDReader.IsRunning AndAlso App.Configuration.UserG120 Then
+                If G120IOModule IsNot Nothing AndAlso G120IOModule.IsRunning AndAlso App.Configuration.UserG120 Then
 
-                    G120RFIDReader.SetSLRed(True)
-                    G120RFIDReader.SetSLAmber(False)
-                    G120RFIDReader.SetSLGreen(False)
+                    G120IOModule.SetSLRed(True)
+                    G120IOModule.SetSLAmber(False)
+                    G120IOModule.SetSLGreen(False)
 
                 End If
 
@@ -1945,13 +1945,13 @@ Public Class FrmMain
                 lblCoreStatus.BackColor = Color.LimeGreen
                 lblCoreStatus.ForeColor = Color.Black
 
-                If G120RFIDReader IsNot Nothing AndAlso _
-                    G120RFIDReader.IsRunning AndAlso _
+                If G120IOModule IsNot Nothing AndAlso _
+                    G120IOModule.IsRunning AndAlso _
                             App.Configuration.UserG120 Then
 
-                    G120RFIDReader.SetSLAmber(False)
-                    G120RFIDReader.SetSLRed(False)
-                    G120RFIDReader.SetSLGreen(True)
+                    G120IOModule.SetSLAmber(False)
+                    G120IOModule.SetSLRed(False)
+                    G120IOModule.SetSLGreen(True)
 
                 End If
 
@@ -1987,13 +1987,13 @@ Public Class FrmMain
                 lblCoreStatus.BackColor = Color.Red
                 lblCoreStatus.ForeColor = Color.Black
 
-                If G120RFIDReader IsNot Nothing AndAlso _
-                    G120RFIDReader.IsRunning AndAlso _
+                If G120IOModule IsNot Nothing AndAlso _
+                    G120IOModule.IsRunning AndAlso _
                         App.Configuration.UserG120 Then
 
-                    G120RFIDReader.SetSLRed(True)
-                    G120RFIDReader.SetSLAmber(False)
-                    G120RFIDReader.SetSLGreen(False)
+                    G120IOModule.SetSLRed(True)
+                    G120IOModule.SetSLAmber(False)
+                    G120IOModule.SetSLGreen(False)
 
                 End If
 
@@ -2039,11 +2039,11 @@ Public Class FrmMain
                 lblCoreStatus.BackColor = Color.LimeGreen
                 lblCoreStatus.ForeColor = Color.Black
 
-                If G120RFIDReader IsNot Nothing AndAlso G120RFIDReader.IsRunning AndAlso App.Configuration.UserG120 Then
+                If G120IOModule IsNot Nothing AndAlso G120IOModule.IsRunning AndAlso App.Configuration.UserG120 Then
 
-                    G120RFIDReader.SetSLAmber(False)
-                    G120RFIDReader.SetSLRed(False)
-                    G120RFIDReader.SetSLGreen(True)
+                    G120IOModule.SetSLAmber(False)
+                    G120IOModule.SetSLRed(False)
+                    G120IOModule.SetSLGreen(True)
 
                 End If
 
