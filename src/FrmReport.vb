@@ -107,30 +107,29 @@ Public Class FrmReport
                     dsPjMgmtReport.TagData.AcceptChanges()
 
                     ' Get the job number entered in one of the controls
-                    Dim strInJobNumber As String = txtJobNum.Text() ' Assuming txtJobNum is an input field where the job number is entered
+                    Dim strInJobNumber As String = txtJobNum.Text ' Assuming txtJobNum is an input field where the job number is entered
 
                     ' Create a response object to hold the fetched data
-                    Dim assmsgres As AssetMstrListResponse = Nothing
+                    Dim assetResponse As AssetMstrListResponse = Nothing
 
                     ' Fetch the asset data for the job number
-                    If CoreClientCtrl.AssetMaster_GetByJobNbr(strInJobNumber, assmsgres) Then
+                    If CoreClientCtrl.AssetMaster_GetByJobNbr(strInJobNumber, assetResponse) Then
 
                         ' An empty list adds no rows and leaves the grid empty.
-                        Dim assmslst As List(Of AssetMaster) = assmsgres.AssetList
-                        For Each assElem As AssetMaster In assmslst
+                        For Each assElem As AssetMaster In assetResponse.AssetList
 
                             ' An empty Assembly gives an empty last character.
                             Dim lastDigit As String = Strings.Right(assElem.Assembly, 1)
 
                             ' Team says there's some missing types from MES
-                            If (assElem.Type = "" = True) OrElse (assElem.Type.Length <= 2 = True) Then
-                                If lastDigit = CRI_String(17234) = True Then
+                            If (assElem.Type = "") OrElse (assElem.Type.Length <= 2) Then
+                                If lastDigit = CRI_String(17234) Then
                                     ' The integer is converted to the string "1", which is the
                                     ' form CnvType matches.
                                     assElem.Type = 1
-                                ElseIf lastDigit = CRI_String(17240) = True Then
+                                ElseIf lastDigit = CRI_String(17240) Then
                                     assElem.Type = 3
-                                ElseIf lastDigit = CRI_String(17246) = True Then
+                                ElseIf lastDigit = CRI_String(17246) Then
                                     assElem.Type = 2
                                 Else
                                     ' Falls back to code 15 when the last character matches none
@@ -151,7 +150,7 @@ Public Class FrmReport
                             ' Only the type CnvType returns for code "3" keeps the source
                             ' Component, Height and Width. Every other type gets a component from
                             ' Assembly and zero sizes.
-                            If convType = CRI_String(4442) = True Then
+                            If convType = CRI_String(4442) Then
                                 newRow.Component = assElem.Component
                             Else
 
@@ -180,7 +179,7 @@ Public Class FrmReport
                             End If
                             newRow.Type = convType
 
-                            If convType = CRI_String(4442) = True Then
+                            If convType = CRI_String(4442) Then
                                 newRow.Height = assElem.Height
                                 ' Decimal.Round rounds half to even, so 2.00005 becomes 2.0000 and
                                 ' 2.00015 becomes 2.0002.
@@ -215,8 +214,8 @@ Public Class FrmReport
 
                 Else
                     ' Display a message to the user if the ThreadManager is not running
-                    Dim result As DialogResult = BigMessageBox.Show(CRI_String(17288), CRI_String(17386),
-                                                               MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    BigMessageBox.Show(CRI_String(17288), CRI_String(17386),
+                                       MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             End If
 
@@ -287,7 +286,7 @@ Public Class FrmReport
 
         dsPjMgmtReport.TagData.Clear()
         dsPjMgmtReport.TagData.AcceptChanges()
-        txtJobNum.Text() = ""
+        txtJobNum.Text = ""
 
     End Sub
 
