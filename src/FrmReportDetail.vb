@@ -2,7 +2,6 @@ Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Grid
 Imports NorthernApex
 Imports NorthernApex.Logger
-Imports NorthernApex.Threading
 Imports NorthernApex.DorreLio.Core
 
 Public Class FrmReportDetail
@@ -47,7 +46,7 @@ Public Class FrmReportDetail
         Try
             ' Skips the refresh while one is already running or the control app is missing or
             ' stopped.
-            If (Not (bRunPending)) AndAlso controlAppMain IsNot Nothing AndAlso DirectCast(controlAppMain, IManagedThread).IsRunning Then
+            If Not bRunPending AndAlso controlAppMain IsNot Nothing AndAlso controlAppMain.IsRunning Then
                 bRunPending = True
 
                 Dim i As Integer = 1

@@ -1,20 +1,10 @@
-' Stand-in for the DorreLio Core server and its client library (NorthernApex.DorreLio.Core,
-' NorthernApex.DorreLio.v2.DAL, NorthernApex.Threading), which cannot be had here. The server is a
+' Stand-in for the DorreLio Core server and its client library (NorthernApex.DorreLio.Core and
+' NorthernApex.DorreLio.v2.DAL), which cannot be had here. The server is a
 ' store in the running program's memory, one for the process; its data is gone when the program
 ' ends. The sign-in is a plain stand-in for a sign-in service: any key passes, an empty one fails.
 Imports System.Threading
 Imports CabineTRACK.DorreLio.TagStructure
 Imports NorthernApex.DorreLio.v2.DAL
-Imports NorthernApex.Threading
-
-Namespace NorthernApex.Threading
-
-    ''' <summary>A controller that works on a thread of its own.</summary>
-    Public Interface IManagedThread
-        ReadOnly Property IsRunning As Boolean
-    End Interface
-
-End Namespace
 
 Namespace NorthernApex.DorreLio.v2.DAL
 
@@ -112,7 +102,6 @@ Namespace NorthernApex.DorreLio.Core
     End Class
 
     Public Class CoreClientControl
-        Implements IManagedThread
 
         Public Delegate Sub ConnectionStatusChangedDelegate(sender As Object, isConnected As Boolean)
         Public Delegate Sub AuthenticationChangedDelegate(sender As Object, response As CoreAuthResponse)
@@ -138,7 +127,7 @@ Namespace NorthernApex.DorreLio.Core
             End Get
         End Property
 
-        Public ReadOnly Property IsRunning As Boolean Implements IManagedThread.IsRunning
+        Public ReadOnly Property IsRunning As Boolean
             Get
                 Return mRunning
             End Get
