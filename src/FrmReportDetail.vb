@@ -11,23 +11,23 @@ Public Class FrmReportDetail
 
     Private INSTATS As Boolean
     Private bRunPending As Boolean
-    Private controlAppMain As CoreClientControl
+    Private coreClientCtrl As CoreClientControl
     Private serialNumber As String
-    Private modelNumber As String
+    Private tagType As String
     Private bInitialized As Boolean
 
     Public Sub New(coreClient As CoreClientControl, id As String, jobNbr As String, assembly As String, component As String, type As String)
 
         InitializeComponent()
 
-        controlAppMain = coreClient
+        coreClientCtrl = coreClient
         serialNumber = id
-        modelNumber = type
+        tagType = type
 
         lblJobNum.Text = jobNbr
         lblAssembly.Text = assembly
         lblComponent.Text = serialNumber
-        lblType.Text = modelNumber
+        lblType.Text = tagType
 
         dsInfo = New dsTagData
         gcReportDetailList.DataSource = dsInfo
@@ -44,9 +44,9 @@ Public Class FrmReportDetail
     Protected Sub HandleGetObsInfo()
 
         Try
-            ' Skips the refresh while one is already running or the control app is missing or
+            ' Skips the refresh while one is already running or the core client is missing or
             ' stopped.
-            If Not bRunPending AndAlso controlAppMain IsNot Nothing AndAlso controlAppMain.IsRunning Then
+            If Not bRunPending AndAlso coreClientCtrl IsNot Nothing AndAlso coreClientCtrl.IsRunning Then
                 bRunPending = True
 
                 Dim i As Integer = 1
@@ -58,7 +58,7 @@ Public Class FrmReportDetail
 
                 ' The tag is looked up as "C-" plus the serial, e.g. "C-1264284F9987". If the call
                 ' fails, the list stays empty and the grid is left empty.
-                If controlAppMain.GetObservationByTagEPC("C-" + serialNumber, obsResponse) Then
+                If coreClientCtrl.GetObservationByTagEPC("C-" + serialNumber, obsResponse) Then
                     For Each obs As Observation In obsResponse.ObservationList
                         observationList.Add(obs)
                     Next
